@@ -20,6 +20,10 @@ Public Class Form_main
         End If
     End Sub
 
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
     Private Sub AboutToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem1.Click
         Form2.ShowDialog()
     End Sub
@@ -405,10 +409,10 @@ Public Class Form_main
                     Perimeter += Math.Sqrt(((CoordinatesX(j) - CoordinatesX(j + 1)) ^ 2) + (CoordinatesY(j) - CoordinatesY(j + 1)) ^ 2)
                     Cont = j
                 Next
-                ' When Form5's RadioButton2 is checked, a segment back to the specimen's first
-                ' point is added.
+                ' When Form5's RadioButton2 is checked, a segment from the specimen's last point
+                ' back to its first point is added.
                 If Form5.RadioButton2.Checked = True Then
-                    Perimeter = Perimeter + Math.Sqrt(((CoordinatesX(Cont) - CoordinatesX(CounterS)) ^ 2) + (CoordinatesY(Cont) - CoordinatesY(CounterS)) ^ 2)
+                    Perimeter = Perimeter + Math.Sqrt(((CoordinatesX(Cont + 1) - CoordinatesX(CounterS)) ^ 2) + (CoordinatesY(Cont + 1) - CoordinatesY(CounterS)) ^ 2)
                 End If
 
                 ' Perimeter scales linearly with SCALE and is reset afterwards.

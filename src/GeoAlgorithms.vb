@@ -8,14 +8,14 @@ Public Class GeoAlgorithms
             My.Settings.Save()
             ' Call the visualizer with the selected algorithm
             If (radbShAllAlg.Checked) Then
-                Form_main.Visualizer.Fun("all")
+                Visualizer.Fun("all")
             ElseIf radbShSeleAlg.Checked Then
 
-                Form_main.Visualizer.Fun("Selected")
+                Visualizer.Fun("Selected")
             End If
             ''' Start the visualizer
-            Form_main.Visualizer.Show()
-            Form_main.Visualizer.Focus()
+            Visualizer.Show()
+            Visualizer.Focus()
 
         Catch ex As Exception
             Form_main.ErShow("Error:" + ex.Message)
