@@ -671,7 +671,7 @@ Public Class Form_main
                 Try
                     ' The image is looked up in the folder chosen above, and a missing file stops
                     ' the whole batch.
-                    b = Drawing.Bitmap.FromFile(FolderBrowserDialog1.SelectedPath & "\" & Image)
+                    b = Drawing.Bitmap.FromFile(FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & Image)
                 Catch ex As Exception
                     ErShow("Could not find the file: " & ex.Message)
                     ProgressBar.Close()
@@ -717,7 +717,7 @@ Public Class Form_main
                     ' Output goes next to the input as "GMTP_" plus the image name. Save without a
                     ' format uses the bitmap's RawFormat, and a newly created bitmap falls back to
                     ' PNG whatever the extension.
-                    b.Save(FolderBrowserDialog1.SelectedPath & "\GMTP_" & Image)
+                    b.Save(FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & "GMTP_" & Image)
                 Catch ex As Exception
                     ' A failed save is reported, and the loop moves on to the next specimen.
                     ErShow("Cannot Save the Image: " & Image & vbNewLine & ex.Message)

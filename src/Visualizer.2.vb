@@ -525,7 +525,7 @@ Partial Public Class Visualizer
                     DrawingZone2.DrawImage(seriPB(pbCounter).BackgroundImage, 0, 0)
                     ' The name depends only on the specimen position, so a later run into the same
                     ' folder overwrites earlier files.
-                    Dim savefile As String = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & "\" & CStr(l) & "-GMTP" & ".bmp"
+                    Dim savefile As String = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & CStr(l) & "-GMTP" & ".bmp"
                     finalBtImage2.Save(savefile, System.Drawing.Imaging.ImageFormat.Bmp)
                 End If
                 If FormVisualizerOptions.chkbShowSpInfo.Checked = True Then
@@ -626,7 +626,7 @@ Partial Public Class Visualizer
             'write all the info to a file and save it
             If FormVisualizerOptions.chkbSaveCoordinates.Checked = True And FormVisualizerOptions.FolderBrowserDialog1.SelectedPath <> "" Then
 
-                Dim savefilepath As String = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & "\" & "GMTP-stndCoord.txt"
+                Dim savefilepath As String = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & "GMTP-stndCoord.txt"
                 ' StreamWriter replaces any existing file at this path.
                 Dim filecoord As New StreamWriter(savefilepath)
                 filecoord.WriteLine(strcur)

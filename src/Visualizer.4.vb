@@ -1809,7 +1809,7 @@ Partial Public Class Visualizer
                     ' Named after shapeCounter, which equals the Case number in "all" mode. In
                     ' "Selected" mode shapeCounter is always 1, so every single-algorithm save
                     ' uses the name 1-GeoAlg.bmp whatever the algorithm.
-                    filename = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & "\" & CStr(shapeCounter) & "-GeoAlg.bmp"
+                    filename = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & CStr(shapeCounter) & "-GeoAlg.bmp"
 
                     Dim myEncoder1 As System.Drawing.Imaging.Encoder = System.Drawing.Imaging.Encoder.Quality
                     Dim myEncoderParameters1 As New System.Drawing.Imaging.EncoderParameters(1)
