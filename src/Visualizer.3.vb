@@ -363,10 +363,10 @@ Partial Public Class Visualizer
         Dim PerimeterofShape As Decimal = 0
         Dim j = 0
         For i = 0 To X.Length - 2
-            PerimeterofShape = PerimeterofShape + ((((X(i + 1) - X(i)) ^ 2) + ((Y(i + 1) - Y(i)) ^ 2)))
+            PerimeterofShape = PerimeterofShape + Math.Sqrt((((X(i + 1) - X(i)) ^ 2) + ((Y(i + 1) - Y(i)) ^ 2)))
             j = i + 1
         Next
-        PerimeterofShape = PerimeterofShape + ((X(0) - X(j)) ^ 2 + (Y(0) - Y(j)) ^ 2)
+        PerimeterofShape = PerimeterofShape + Math.Sqrt((X(0) - X(j)) ^ 2 + (Y(0) - Y(j)) ^ 2)
         PerimeterofShape = Math.Round(PerimeterofShape, 3)
         Return PerimeterofShape
     End Function
