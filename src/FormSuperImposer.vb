@@ -52,7 +52,9 @@ Public Class FormSuperImposer
             Me.Panel1.Height = Me.Height
 
             ' Arrays are reference types, so X and Y share the caller's arrays. Every drag, rotate
-            ' and resize below changes the caller's coordinates in place.
+            ' and resize below changes the caller's coordinates in place. A third or later shape
+            ' leaves the specimen in place.
+            If Me.specCounter > 2 Then Exit Sub
             X = Xi
             Y = Yi
             Dim W As Integer = Convert.ToInt32(FormVisualizerOptions.NumUDOutLWidth.Value)
