@@ -972,7 +972,7 @@ Public Class Form_main
                 Outlines(i) = Regex.Replace(Outlines(i), PatternOutlines, "")
                 Outlines(i) = Regex.Replace(Outlines(i), PatternScale, "")
                 Outlines(i) = Regex.Replace(Outlines(i), PatternComment, "")
-                Outlines(i) = Regex.Replace(Outlines(i), "\n{2,}", "")
+                Outlines(i) = Regex.Replace(Outlines(i), "\n{2,}", vbLf)
                 x = x & Outlines(i)
             Next
             ' ID= tokens are removed in one pass over the joined text.

@@ -82,7 +82,7 @@ Friend Module Ui
     End Sub
 
     Friend Function Lines(text As String) As String()
-        Return text.Trim.Split({vbCrLf, vbLf, vbCr}, StringSplitOptions.None).Select(Function(l) l.Trim).ToArray
+        Return text.Trim.Split({vbCrLf, vbLf}, StringSplitOptions.None).Select(Function(l) l.Trim).ToArray
     End Function
 
     Friend Function Tps(ParamArray specimens As String()) As String
