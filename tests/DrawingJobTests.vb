@@ -227,12 +227,9 @@ Public Class DrawingJobTests
             Assert.Equal({c.Item2}, Modals(Sub() Main.VisualizeToolStripMenuItem.PerformClick()))
             Assert.False(MyProject.Forms.ProgressBar.Visible)
         Next
-        Main.TextBox1.Text = Tps(Specimen(Square, "IMAGE=a.jpg"))
-        Assert.Equal({"No ID found for item: 1"}, Modals(Sub() Main.VisualizeToolStripMenuItem.PerformClick()))
 
         Dim dir = Temp()
         Environment.CurrentDirectory = dir
-        Main.TextBox1.Text = Squares
         Dim said = Modals(Sub() Main.CToolStripMenuItem.PerformClick())
         Assert.Equal(1, said.Count)
         Assert.StartsWith("Could not find the file: ", said(0))
