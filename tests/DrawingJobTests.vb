@@ -118,7 +118,6 @@ Public Class DrawingJobTests
         Assert.Equal(700D, Opts.numUDCellWidth.Value)
         Assert.Equal(Color.SeaGreen.ToArgb, Opts.btnBgColor.BackColor.ToArgb)
         Assert.Equal("2-5", Opts.txtbTrackLines.Text)
-        MySettings.Default.Reset()
     End Sub
 
     <Fact>
