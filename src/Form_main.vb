@@ -20,6 +20,13 @@ Public Class Form_main
         End If
     End Sub
 
+    Private Sub MenuStrip1_MenuActivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuStrip1.MenuActivate
+        ' Mono throws when a focused box's text is replaced while its selection spans lines that
+        ' the new text removes (after Ctrl+A), and every job that writes the boxes starts here.
+        TextBox1.DeselectAll()
+        TextBox2.DeselectAll()
+    End Sub
+
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub

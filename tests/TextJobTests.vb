@@ -43,6 +43,23 @@ Public Class TextJobTests
     End Sub
 
     <Fact>
+    Sub AJobFromTheMenuReplacesAFocusedBoxAfterCtrlA()
+        Fresh()
+        Main.TPSoutlineToolStripMenuItem.PerformClick()
+        Main.TextBox1.Focus()
+        Application.DoEvents()
+        Assert.True(Main.TextBox1.Focused)
+        Dim fl = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Control).GetMethod("OnKeyPress", fl).Invoke(Main.TextBox1, {New KeyPressEventArgs(Convert.ToChar(1))})
+        Dim at = Main.ExamplesToolStripMenuItem.Bounds.Location + New Size(5, 5)
+        For Each m In {"OnMouseMove", "OnMouseDown"}
+            GetType(Control).GetMethod(m, fl).Invoke(Main.MenuStrip1, {New MouseEventArgs(MouseButtons.Left, 1, at.X, at.Y, 0)})
+        Next
+        Main.EFAoutToolStripMenuItem.PerformClick()
+        Assert.Equal(Main.LabelEFAex.Text, Main.TextBox1.Text)
+    End Sub
+
+    <Fact>
     Sub TpsToPastGroupsRowsByFallingId()
         Fresh()
         Assert.Equal({". x1 y1 x2 y2 x3 y3 x4 y4",
