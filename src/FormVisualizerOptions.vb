@@ -55,11 +55,13 @@ Public Class FormVisualizerOptions
     End Sub
     ''' <summary>
     ''' Shared by every colour button. Compo is late-bound, so the sender must expose a BackColor
-    ''' property. ColorDialog1 keeps its last colour between calls.
+    ''' property. ColorDialog1 keeps its last colour between calls, and a cancelled pick leaves the
+    ''' button as it was.
     ''' </summary>
     Sub getBtnColor(ByVal Compo)
-        ColorDialog1.ShowDialog()
-        Compo.backcolor = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            Compo.backcolor = ColorDialog1.Color
+        End If
 
     End Sub
 
