@@ -107,7 +107,7 @@ Public Class Form_main
     ''' The pattern consumes the trailing line break, so a COMMENT= on the last line without one is
     ''' left in place.
     ''' </summary>
-    Dim PatternComment As String = "COMMENT=[\s\w-]+\n"
+    Dim PatternComment As String = "COMMENT=[\s\w-]*?\n"
     ''' <summary>
     ''' myConverter applies this and PatternID without IgnoreCase, unlike the other header tokens.
     ''' </summary>
@@ -115,9 +115,9 @@ Public Class Form_main
     Dim PatternID As String = "ID=[a-zA-Z0-9]+"
     ''' <summary>
     ''' This drops a decimal point followed by five or more zeros, together with those zeros, so
-    ''' "12.00000" becomes "12".
+    ''' "12.00000" becomes "12". Zeros followed by another digit, as in "12.000001", stay.
     ''' </summary>
-    Dim PatternExtraZeros As String = "\.[0]{5,}"
+    Dim PatternExtraZeros As String = "\.[0]{5,}(?![0-9])"
     Dim PatternExtraNewLines As String = "\n+"
     Dim PatternExtraWhiteSpaces As String = "\s{2,}"
     ''' <summary>
@@ -702,24 +702,26 @@ Public Class Form_main
                 ' loops below read from.
                 Countx = 0
 
-                ReDim pts(CInt(NewLine.Length / 2 - 1))
-                ReDim A(CInt(NewLine.Length / 2 - 1))
-                ReDim p(CInt(NewLine.Length / 2 - 1))
+                ReDim pts(NewLine.Length \ 2 - 1)
+                ReDim A(NewLine.Length \ 2 - 1)
+                ReDim p(NewLine.Length \ 2 - 1)
 
-                For j = 0 To CInt(NewLine.Length / 2 - 1)
+                For j = 0 To NewLine.Length \ 2 - 1
                     A(j) = CoordinatesX(j)
                     ' Outline Y counts up from the image's bottom edge, while bitmap rows count
                     ' down from the top. For example, a height of 600 and y 100 give row 500.
                     p(j) = Math.Abs(CoordinatesY(j) - b.Height)
                 Next
 
-                For j = 0 To CInt(NewLine.Length / 2 - 1)
+                For j = 0 To NewLine.Length \ 2 - 1
                     ' Convert.ToInt32 rounds to the nearest integer, with halves going to the even
                     ' value.
                     pts(j) = New Point(Convert.ToInt32(A(j)), Convert.ToInt32(p(j)))
                 Next
 
+                Dim loaded As Bitmap = b
                 b = ExtractPolygonAreaOfBitmap(b, pts)
+                loaded.Dispose()
                 Try
                     ' Output goes next to the input as "GMTP_" plus the image name. Save without a
                     ' format uses the bitmap's RawFormat, and a newly created bitmap falls back to
@@ -729,6 +731,7 @@ Public Class Form_main
                     ' A failed save is reported, and the loop moves on to the next specimen.
                     ErShow("Cannot Save the Image: " & Image & vbNewLine & ex.Message)
                 End Try
+                b.Dispose()
 
                 ProgressBar.ProgressBar1.Value += 1
             Next
@@ -814,18 +817,18 @@ Public Class Form_main
                 Dim CoordSplit() As String = Split(SinLine(i), " ")
                 Dim k As Integer = 0
                 ' Both arrays hold one entry per X,Y pair.
-                ReDim xDiff(CInt(CoordSplit.Length / 2 - 1))
-                ReDim yDiff(CInt(CoordSplit.Length / 2 - 1))
+                ReDim xDiff(CoordSplit.Length \ 2 - 1)
+                ReDim yDiff(CoordSplit.Length \ 2 - 1)
                 For j = 0 To CoordSplit.Length - 2 Step 2
                     xDiff(k) = CoordSplit(j)
                     yDiff(k) = CoordSplit(j + 1)
                     k += 1
                 Next
-                Dim CoordX(CInt(CoordSplit.Length / 2 - 1)) As Decimal
-                Dim CoordY(CInt(CoordSplit.Length / 2 - 1)) As Decimal
+                Dim CoordX(CoordSplit.Length \ 2 - 1) As Decimal
+                Dim CoordY(CoordSplit.Length \ 2 - 1) As Decimal
                 CoordX(0) = xDiff(0)
                 CoordY(0) = yDiff(0)
-                For j = 1 To CInt(CoordSplit.Length / 2 - 1)
+                For j = 1 To CoordSplit.Length \ 2 - 1
                     ' Each step subtracts the change in Y, so CoordY(j) = 2*yDiff(0) - yDiff(j).
                     ' This mirrors the outline about the first point's Y. For example, y0 = 10 and
                     ' y1 = 15 give CoordY(1) = 5. X is copied unchanged.

@@ -80,12 +80,12 @@ Partial Public Class Visualizer
     Dim PatternCurves As String = "CURVES=[0-9]+"
     Dim PatternOutlines As String = "OUTLINES=[0-9]+"
     Dim PatternScale As String = "SCALE=[0-9\.]+"
-    Dim PatternComment As String = "COMMENT=[\s\w-]+\n"
+    Dim PatternComment As String = "COMMENT=[\s\w-]*?\n"
     Dim PatternPoints As String = "POINTS=[0-9]+"
     Dim PatternID As String = "ID=[a-zA-Z0-9]+"
 
     'extra patterns
-    Dim PatternExtraZeros As String = "\.[0]{5,}"
+    Dim PatternExtraZeros As String = "\.[0]{5,}(?![0-9])"
     Dim PatternExtraNewLines As String = "\n+"
     Dim PatternExtraWhiteSpaces As String = "\s{2,}"
     Dim PatternVariables As String = "Variables=[\w\.=]+"
@@ -112,7 +112,7 @@ Partial Public Class Visualizer
 
         'Post extract
         DataInput = Regex.Replace(DataInput, PatternVariables, " ", RegexOptions.IgnoreCase)
-        ' For example "12.00000" becomes "12".
+        ' For example "12.00000" becomes "12", while "12.000001" stays.
         DataInput = Regex.Replace(DataInput, PatternExtraZeros, "", RegexOptions.IgnoreCase)
         ' Newlines become spaces first so the next step can merge them; a "\r\n" pair leaves "\r
         ' ", which that step collapses.
