@@ -115,6 +115,7 @@ Public Class FormSuperImposer
                 Dim W As Integer = Convert.ToInt32(FormVisualizerOptions.NumUDOutLWidth.Value)
                 Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
                 Dim bm As New Bitmap(Me.Width, Me.Height)
+                PictureBox1.Image?.Dispose()
                 PictureBox1.Image = bm
 
                 Dim g3 As Graphics
@@ -139,8 +140,10 @@ Public Class FormSuperImposer
                 g3.DrawEllipse(P, New Rectangle(Visualizer.ComputeCentroid(X) - W / 2, Visualizer.ComputeCentroid(Y) - W / 2, W, W))
 
                 CalSizeVars()
+                g3.Dispose()
 
             End If
+            P.Dispose()
 
         Catch ex As Exception
             Form_main.ErShow("Error:" & ex.Message)
@@ -188,6 +191,7 @@ Public Class FormSuperImposer
                 Dim dP, DQ As Decimal
                 Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
                 Dim bm As New Bitmap(Me.Width, Me.Height)
+                PictureBox1.Image?.Dispose()
                 PictureBox1.Image = bm
 
                 Dim g3 As Graphics
@@ -222,11 +226,13 @@ Public Class FormSuperImposer
                 g3.DrawEllipse(P, New Rectangle(Visualizer.ComputeCentroid(X) - W / 2, Visualizer.ComputeCentroid(Y) - W / 2, W, W))
 
                 CalSizeVars()
+                g3.Dispose()
 
             Else
 
                 Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
                 Dim bm As New Bitmap(Me.Width, Me.Height)
+                PictureBox1.Image?.Dispose()
                 PictureBox1.Image = bm
 
                 Dim g3 As Graphics
@@ -263,8 +269,10 @@ Public Class FormSuperImposer
                 Next
                 g3.DrawEllipse(P, New Rectangle(Visualizer.ComputeCentroid(X) - W / 2, Visualizer.ComputeCentroid(Y) - W / 2, W, W))
                 CalSizeVars()
+                g3.Dispose()
 
             End If
+            P.Dispose()
 
         Catch ex As Exception
             Form_main.ErShow("Error:" & ex.Message)

@@ -164,8 +164,8 @@ Partial Public Class Visualizer
                                 ColorCounter = 1
                             Else
                                 ColorCounter += 1
-                                groupCounter += 1
                             End If
+                            groupCounter += 1
                         End If
                     Else
                         myColor = CType(ColorArray(0), Color)
@@ -199,10 +199,10 @@ Partial Public Class Visualizer
                 Next
                 countert = 0
                 'size the point arrays to 1/2 of the size of cooord
-                Dim pt(CInt(cooord.Length / 2 - 1)) As Point
-                CoordXScaled = New Decimal(CInt(cooord.Length / 2 - 1)) {}
-                CoordYScaled = New Decimal(CInt(cooord.Length / 2 - 1)) {}
-                For i = 0 To CInt(cooord.Length / 2 - 1)
+                Dim pt(cooord.Length \ 2 - 1) As Point
+                CoordXScaled = New Decimal(cooord.Length \ 2 - 1) {}
+                CoordYScaled = New Decimal(cooord.Length \ 2 - 1) {}
+                For i = 0 To cooord.Length \ 2 - 1
                     CoordXScaled(i) = CDec(CoordX(i))
                     CoordYScaled(i) = CDec(CoordY(i))
                 Next
@@ -211,7 +211,7 @@ Partial Public Class Visualizer
                     CoordXScaled(0) = CDec(CoordX(0))
                     CoordYScaled(0) = CDec(CoordY(0))
 
-                    For c = 1 To CInt(cooord.Length / 2 - 1)
+                    For c = 1 To cooord.Length \ 2 - 1
                         ' Each y is mirrored about the first point's y by subtracting the step
                         ' instead of adding it, e.g. y = 10, 15, 12 becomes 10, 5, 8, which turns
                         ' upward-growing input into top-down screen coordinates.
@@ -234,8 +234,8 @@ Partial Public Class Visualizer
                 LMDist = CDec((CoordXScaled(1) - CoordXScaled(0)) ^ 2 + (CoordYScaled(1) - CoordYScaled(0)) ^ 2)
                 LMDist = CDec(Math.Sqrt(CDbl(tempLM)))
                 'Loop to Calculate Distance Between Points
-                For LMX = 0 To CInt(cooord.Length / 2 - 1)
-                    For LMY = 0 To CInt(cooord.Length / 2 - 1)
+                For LMX = 0 To cooord.Length \ 2 - 1
+                    For LMY = 0 To cooord.Length \ 2 - 1
                         TempDist = CDec((CoordXScaled(LMY) - CoordXScaled(LMX)) ^ 2 + (CoordYScaled(LMY) - CoordYScaled(LMX)) ^ 2)
                         TempDist = CDec(Math.Sqrt(CDbl(TempDist)))
                         If TempDist > LMDist Then
@@ -262,9 +262,11 @@ Partial Public Class Visualizer
                 Dista = CDec(Math.Sqrt(CDbl(Dista)))
                 MinDista = CDec((CoordXScaled(0) - MeanX) ^ 2 + (CoordYScaled(0) - MeanY) ^ 2)
                 MinDista = CDec(Math.Sqrt(CDbl(MinDista)))
+                MaxLine = 0
+                MinLine = 0
 
                 'Loop to Calculate Distance Between Points
-                For n = 0 To CInt(cooord.Length / 2 - 1)
+                For n = 0 To cooord.Length \ 2 - 1
                     'Get The Distance between Centroid & the Point
                     TempDista = CDec((CoordXScaled(n) - MeanX) ^ 2 + (CoordYScaled(n) - MeanY) ^ 2)
                     TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
@@ -285,7 +287,7 @@ Partial Public Class Visualizer
                     MinDista = CDec((CoordXScaled(0) - MeanX) ^ 2 + (CoordYScaled(0) - MeanY) ^ 2)
 
                     MinDista = CDec(Math.Sqrt(CDbl(MinDista)))
-                    For LMX = 0 To CInt(cooord.Length / 2 - 1)
+                    For LMX = 0 To cooord.Length \ 2 - 1
                         'Get The Distance between Centroid & the Point
                         TempDista = CDec((CoordXScaled(LMX) - MeanX) ^ 2 + (CoordYScaled(LMX) - MeanY) ^ 2)
                         TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
@@ -308,7 +310,7 @@ Partial Public Class Visualizer
                     ' Each data row starts with "_group_image" so rows can be matched back to
                     ' their group and source image.
                     strcur = strcur & "_" & groupCounter & "_" & StrAll & " "
-                    For i = 0 To CInt(cooord.Length / 2 - 1)
+                    For i = 0 To cooord.Length \ 2 - 1
                         strcur = strcur & CoordXScaled(i) & " " & CoordYScaled(i) & " "
                     Next
                     If FormVisualizerOptions.chkbShowCentroid.Checked = True Then
@@ -320,7 +322,7 @@ Partial Public Class Visualizer
                 'end comment
 
                 'fill points into point array
-                For v = 0 To CInt(cooord.Length / 2 - 1)
+                For v = 0 To cooord.Length \ 2 - 1
                     ' CInt rounds to the nearest pixel for the outline polygon, while the lines
                     ' below use the exact Single values.
                     pt(v) = New Point(CInt(CoordXScaled(v)), CInt(CoordYScaled(v)))
@@ -374,7 +376,7 @@ Partial Public Class Visualizer
                 Dim myRadiluslinesPEN As New Pen(myRadiusLColor)
                 myRadiluslinesPEN.DashCap = DashCap.Round
                 myRadiluslinesPEN.Width = CSng(FormVisualizerOptions.NumUDRadiLinewidth.Value)
-                For xC = 0 To CInt(cooord.Length / 2 - 1)
+                For xC = 0 To cooord.Length \ 2 - 1
                     'draw radial lines from each point to centroid
                     If FormVisualizerOptions.chkbShowRadialLines.Checked Then
                         PicDraw.DrawLine(myRadiluslinesPEN, CSng(CoordXScaled(xC)), CSng(CoordYScaled(xC)), CSng(MeanX), CSng(MeanY))
@@ -414,7 +416,8 @@ Partial Public Class Visualizer
                         Last_Point = Regex.Match(str4, "-\d+").Value
                         Last_Point = Regex.Match(Last_Point, "\d+").Value
 
-                        If CInt(First_Point1) > CDbl(PointsValue) Then
+                        If CInt(First_Point1) >= CDbl(PointsValue) Or CInt(Last_Point) >= CDbl(PointsValue) Then
+                            ProgressBar.Close()
                             Form_main.ErShow("The number in TrackLines section is greater than the Number of points")
                             Exit Sub
                         Else
@@ -432,6 +435,11 @@ Partial Public Class Visualizer
                     Else
                         ' A single number draws one track line from that landmark index.
                         First_Point = Regex.Match(str4, "\d+").Value
+                        If CInt(First_Point) >= CDbl(PointsValue) Then
+                            ProgressBar.Close()
+                            Form_main.ErShow("The number in TrackLines section is greater than the Number of points")
+                            Exit Sub
+                        End If
                         PicDraw.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
                         DrawingZone.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
 
@@ -443,7 +451,7 @@ Partial Public Class Visualizer
 
                     ' The mean shape is built from sums of standardized coordinates; ShowMeanShape
                     ' receives the sums together with the specimen count.
-                    For i = 0 To CInt(cooord.Length / 2 - 1)
+                    For i = 0 To cooord.Length \ 2 - 1
                         ShapeMeanX(i) += CoordXScaled(i)
                         ShapeMeanY(i) += CoordYScaled(i)
                     Next
@@ -451,7 +459,7 @@ Partial Public Class Visualizer
                 End If
 
                 If FormVisualizerOptions.radbOutlinePoints.Checked = True Then
-                    For i = 0 To CInt(cooord.Length / 2 - 1)
+                    For i = 0 To cooord.Length \ 2 - 1
                         ' The rectangle is offset by half the width to center the dot on the
                         ' landmark, e.g. width 6 at (100, 50) gives (97, 47, 6, 6).
                         PicDraw.FillEllipse(ptoutlinecolor, New Drawing.Rectangle(CInt(CoordXScaled(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), CInt(CoordYScaled(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), CInt(FormVisualizerOptions.NumUDOutLWidth.Value), CInt(FormVisualizerOptions.NumUDOutLWidth.Value)))
@@ -493,7 +501,7 @@ Partial Public Class Visualizer
 
                 If FormVisualizerOptions.chkbShowPointNumber.Checked = True Then
 
-                    For b = 0 To CInt(cooord.Length / 2 - 1)
+                    For b = 0 To cooord.Length \ 2 - 1
                         Dim pointNumberSize As Integer = CInt(FormVisualizerOptions.NumUDPointNumberSize.Value)
                         Dim pointNumberFont As New Font(FormVisualizerOptions.cmboFont.Text, pointNumberSize, fs, GraphicsUnit.Pixel)
                         Dim pointNumberBrush As New SolidBrush(FormVisualizerOptions.btnPointNumberColor.BackColor)
@@ -507,6 +515,8 @@ Partial Public Class Visualizer
 
                         ' Point numbers go only into the cell, never into the superimposed image.
                         PicDraw.DrawString(b, pointNumberFont, pointNumberBrush, CSng(pointNumberXY), CSng(pointNumberyY))
+                        pointNumberFont.Dispose()
+                        pointNumberBrush.Dispose()
                     Next
                 End If
                 If FormVisualizerOptions.chkbSaveImages.Checked = True And FormVisualizerOptions.FolderBrowserDialog1.SelectedPath <> "" Then
@@ -527,6 +537,8 @@ Partial Public Class Visualizer
                     ' folder overwrites earlier files.
                     Dim savefile As String = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & CStr(l) & "-GMTP" & ".bmp"
                     finalBtImage2.Save(savefile, System.Drawing.Imaging.ImageFormat.Bmp)
+                    DrawingZone2.Dispose()
+                    finalBtImage2.Dispose()
                 End If
                 If FormVisualizerOptions.chkbShowSpInfo.Checked = True Then
 
@@ -637,6 +649,8 @@ Partial Public Class Visualizer
 
 
         Catch ex As Exception
+            pbCounter = 0
+            ProgressBar.Close()
             MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub

@@ -74,6 +74,11 @@ Partial Public Class Visualizer
                     Graph.DrawEllipse(PN, New Rectangle(Convert.ToInt32(X(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), Convert.ToInt32(Y(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), Convert.ToInt32(FormVisualizerOptions.NumUDOutLWidth.Value), Convert.ToInt32(FormVisualizerOptions.NumUDOutLWidth.Value)))
                 End If
             Next
+            Graph.Dispose()
+            OutlineBrush.Dispose()
+            BackgroundBrush.Dispose()
+            rg1.Dispose()
+            PN.Dispose()
             Dim form As New Form
             Dim pictureBox As New PictureBox
             form.Controls.Add(pictureBox)

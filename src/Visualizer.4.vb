@@ -48,6 +48,8 @@ Partial Public Class Visualizer
         ' width, and this line sits outside the Try below.
         Width = FormVisualizerOptions.txtbFormSize.Text
         Thick3 = Convert.ToInt32(FormVisualizerOptions.NumUDCentroidWidth.Value)
+        ' The outline takes the colour Visualize gives the first specimen.
+        AlgColor = If(FormVisualizerOptions.RadbOutColFixed.Checked, FormVisualizerOptions.btnOutlineColor.BackColor, CType(cola(0), Color))
         If FormVisualizerOptions.chkbMaximizeForm.Checked = True Then
             Me.WindowState = FormWindowState.Maximized
         End If
@@ -116,18 +118,16 @@ Partial Public Class Visualizer
 
                 lineCounter = 0
 
-                ' Length / 2 is floating-point division, and the bound is rounded half to even
-                ' when converted. 7 tokens give 2.5 → 2, three slots for three parsed pairs. 9
-                ' tokens give 3.5 → 4, five slots for four pairs, so the last slot takes a getBX
-                ' entry this pass did not fill.
-                ReDim CenterPoints(getStringArray.Length / 2 - 1)
-                ReDim CoordXScaled(getStringArray.Length / 2 - 1)
-                ReDim CoordYScaled(getStringArray.Length / 2 - 1)
+                ' Length \ 2 counts whole pairs, so 9 tokens give four slots for the four parsed
+                ' pairs, as in the loop above.
+                ReDim CenterPoints(getStringArray.Length \ 2 - 1)
+                ReDim CoordXScaled(getStringArray.Length \ 2 - 1)
+                ReDim CoordYScaled(getStringArray.Length \ 2 - 1)
 
                 ' Assigning the strings to the Decimal arrays converts them with the current
                 ' culture. The decimal separator in the text has to match it, and a token that is
                 ' not a number raises into the Catch.
-                For counter3 As Integer = 0 To getStringArray.Length / 2 - 1
+                For counter3 As Integer = 0 To getStringArray.Length \ 2 - 1
                     CoordXScaled(counter3) = getBX(counter3)
                     CoordYScaled(counter3) = getBY(counter3)
                 Next counter3
@@ -140,7 +140,7 @@ Partial Public Class Visualizer
                     CoordXScaled(0) = getBX(0)
                     CoordYScaled(0) = getBY(0)
 
-                    For counter4 As Integer = 1 To getStringArray.Length / 2 - 1
+                    For counter4 As Integer = 1 To getStringArray.Length \ 2 - 1
                         ' Reads the previous converted y but the raw difference between
                         ' neighbouring inputs, so the loop has to run upward from index 1.
                         CoordYScaled(counter4) = CoordYScaled(counter4 - 1) - (CDec(getBY(counter4)) - CDec(getBY(counter4 - 1)))
@@ -151,7 +151,7 @@ Partial Public Class Visualizer
                 ' leaves them. That includes the centroid, the polygon points and every Case.
                 StandardizeShape(CoordXScaled, CoordYScaled, shapeCounter)
 
-                For counter5 As Integer = 0 To getStringArray.Length / 2 - 1
+                For counter5 As Integer = 0 To getStringArray.Length \ 2 - 1
                     ' Convert.ToInt32 rounds half to even, so 12.5 becomes 12 and 13.5 becomes 14.
                     CenterPoints(counter5) = New Point(Convert.ToInt32(CoordXScaled(counter5)), Convert.ToInt32(CoordYScaled(counter5)))
                 Next counter5
@@ -206,7 +206,7 @@ Partial Public Class Visualizer
                 ' pass adds the optional outline ring, and the second lays the fill back over any
                 ' pattern dots that covered it.
                 If FormVisualizerOptions.radbOutlinePoints.Checked = True And FormVisualizerOptions.chkbFunShOrgShp.Checked = True Then
-                    For CtrOut As Integer = 0 To getStringArray.Length / 2 - 1
+                    For CtrOut As Integer = 0 To getStringArray.Length \ 2 - 1
                         ' The rectangle is centred on the point: a point at (100, 50) with width 6
                         ' gives left 97, top 47 and a 6 by 6 size.
                         g.FillEllipse(GeoPointBrush, New Rectangle(Convert.ToInt32(CoordXScaled(CtrOut) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), Convert.ToInt32(CoordYScaled(CtrOut) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), FormVisualizerOptions.NumUDOutLWidth.Value, FormVisualizerOptions.NumUDOutLWidth.Value))
@@ -1773,7 +1773,7 @@ Partial Public Class Visualizer
 
                     ' Drawn after the Select, so the original points sit on top of the pattern.
                     If FormVisualizerOptions.radbOutlinePoints.Checked = True Then
-                        For CtrOut As Integer = 0 To getStringArray.Length / 2 - 1
+                        For CtrOut As Integer = 0 To getStringArray.Length \ 2 - 1
                             g.FillEllipse(GeoPointBrush, New Rectangle(Convert.ToInt32(CoordXScaled(CtrOut) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), Convert.ToInt32(CoordYScaled(CtrOut) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), FormVisualizerOptions.NumUDOutLWidth.Value, FormVisualizerOptions.NumUDOutLWidth.Value))
                         Next CtrOut
                     End If
@@ -1817,8 +1817,17 @@ Partial Public Class Visualizer
                     myEncoderParameters1.Param(0) = myEncoderParameter1
 
                     myBitmap1.Save(filename, ImageFormat.Bmp)
+                    garph.Dispose()
+                    myBitmap1.Dispose()
+                    region1.Dispose()
+                    Nowbrush.Dispose()
                 End If
 
+                g.Dispose()
+                CentroidBrush.Dispose()
+                GeoPointBrush.Dispose()
+                pOLColor.Dispose()
+                pen1.Dispose()
                 pbCounter += 1
                 ' After the last tile this reaches FunStart + 1, the Maximum set above.
                 ProgressBar.ProgressBar1.Value += 1
@@ -1834,6 +1843,8 @@ Partial Public Class Visualizer
         Catch ex As Exception
             ' Any exception inside the loop ends the remaining tiles. Tiles already added stay in
             ' Panel1.
+            pbCounter = 0
+            ProgressBar.Close()
             Form_main.ErShow("Error:" & ex.Message)
         End Try
     End Sub
