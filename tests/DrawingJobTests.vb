@@ -3,11 +3,12 @@ Public Class DrawingJobTests
 
     ''' <summary>
     ''' Three squares of other sizes and places, turned by 0, 30 and 45 degrees; all standardize to
-    ''' one shape.
+    ''' one shape. A comment with a point leaves one token over, another stands before the
+    ''' coordinates, and a value lies just above a whole number.
     ''' </summary>
     Private Shared ReadOnly Squares As String = Tps(Specimen(Square, "IMAGE=a.jpg", "ID=1", "SCALE=0.5"),
-                                                    Specimen("18.902 5.902 24.098 8.902 21.098 14.098 15.902 11.098", "IMAGE=b.jpg", "ID=2"),
-                                                    Specimen("3 0 6 3 3 6 0 3", "IMAGE=c.jpg", "ID=3"))
+                                                    Specimen("18.902 5.902 24.098 8.902 21.098 14.098 15.902 11.098", "IMAGE=b.jpg", "ID=2", "COMMENT=No.4"),
+                                                    Specimen("3 0 6 3 3.000001 6 0 3", "IMAGE=c.jpg", "ID=3").Replace("=4" & vbLf, "=4" & vbLf & "COMMENT=c" & vbLf))
 
     Private Shared Function Opts() As FormVisualizerOptions
         Return MyProject.Forms.FormVisualizerOptions
@@ -26,8 +27,9 @@ Public Class DrawingJobTests
             b.Save(IO.Path.Combine(dir, "leaf.png"), Imaging.ImageFormat.Png)
         End Using
         Environment.CurrentDirectory = dir
-        ' A triangle, Y counted up from the bottom edge: rows 5 to 25, columns 10 to 30.
-        Main.TextBox1.Text = Tps(Specimen("10 5 30 5 10 25", "IMAGE=leaf.png", "ID=1"))
+        ' A triangle, Y counted up from the bottom edge: rows 5 to 25, columns 10 to 30, with a fourth
+        ' point on its left side and a comment that leaves a token over.
+        Main.TextBox1.Text = Tps(Specimen("10 5 30 5 10 25 10 15", "IMAGE=leaf.png", "ID=1", "COMMENT=No.4"))
         Assert.Empty(Modals(Sub() Main.CToolStripMenuItem.PerformClick()))
         Using cut As New Bitmap(IO.Path.Combine(dir, "GMTP_leaf.png"))
             Assert.Equal(New Size(20, 20), cut.Size)
@@ -82,6 +84,34 @@ Public Class DrawingJobTests
             Next
             Assert.All(nums.Skip(8), Sub(c) Assert.InRange(c, 199.5, 200.5))
         Next
+
+        ' Eight groups (each ID falls back to 1) take the palette round and on. The max and the min
+        ' line go to each kite's farthest and nearest landmark, which in the second and third is 0.
+        MyProject.Forms.Visualizer = Nothing
+        With Opts()
+            .RadbOutColDynamic.Checked = True
+            .chkbShowRadialLines.Checked = False
+            .chkbShowMaxLine.Checked = True
+            .chkbShowMinLine.Checked = True
+            .NumUDMaxLine.Value = 5
+            .NumUDMinLine.Value = 5
+            .btnMaxLineColor.BackColor = Color.Red
+            .btnMinLineColor.BackColor = Color.Lime
+        End With
+        Dim kites = {"0 0 2 0 10 1 2 2", "10 1 0 0 2 0 2 2", "2 0 10 1 2 2 0 0"}
+        Main.TextBox1.Text = Tps(Enumerable.Range(0, 8).Select(Function(i) Specimen(kites(Math.Min(i, 2)), "IMAGE=k.jpg", "ID=1")).ToArray)
+        Dim cells As Image() = Nothing
+        Assert.Empty(Modals(Sub() Main.VisualizeToolStripMenuItem.PerformClick(),
+                            Sub(f)
+                                cells = MyProject.Forms.Visualizer.Panel1.Controls.Cast(Of PictureBox).Select(Function(c) c.BackgroundImage).ToArray
+                                f.Close()
+                            End Sub))
+        rows = Lines(IO.File.ReadAllText(IO.Path.Combine(dir, "GMTP-stndCoord.txt")))
+        Assert.Equal(Enumerable.Range(1, 8).Select(Function(g) "_" & g & "_k.jpg"), rows.Skip(1).Select(Function(r) r.Split(" "c)(0)))
+        For Each k In {(2, Color.Red), (3, Color.Lime)}
+            Dim v = rows(k.Item1).Split(" "c).Skip(1).Select(Function(n) Double.Parse(n)).ToArray
+            Assert.Equal(k.Item2.ToArgb, CType(cells(k.Item1 - 1), Bitmap).GetPixel(CInt((v(0) + v(8)) / 2), CInt((v(1) + v(9)) / 2)).ToArgb)
+        Next
     End Sub
 
     <Fact>
@@ -93,18 +123,22 @@ Public Class DrawingJobTests
         Assert.Equal(Color.Black.ToArgb, Opts.btnBgColor.BackColor.ToArgb)
         Assert.Equal("1-10", Opts.txtbTrackLines.Text)
 
-        ' Tools > Options: a colour picked for the background, a cell width and a range, Save.
+        ' Tools > Options: a colour picked for the background, a second pick cancelled, a cell width
+        ' and a range, Save.
+        Dim press = "okButton"
         Dim work = Sub(f As Form)
                        If f Is Opts() Then
                            Opts.btnBgColor.PerformClick()
                            Assert.Equal(Color.SeaGreen.ToArgb, Opts.btnBgColor.BackColor.ToArgb)
+                           press = "cancelButton"
+                           Opts.btnBgColor.PerformClick()
                            Opts.numUDCellWidth.Value = 700
                            Opts.txtbTrackLines.Text = "2-5"
                            Opts.btnSaveSettings1.PerformClick()
                            Opts.btnExit.PerformClick()
                        Else
-                           Opts.ColorDialog1.Color = Color.SeaGreen
-                           CType(GetType(ColorDialog).GetField("okButton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Opts.ColorDialog1), Button).PerformClick()
+                           Opts.ColorDialog1.Color = If(press = "okButton", Color.SeaGreen, Color.Red)
+                           CType(GetType(ColorDialog).GetField(press, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Opts.ColorDialog1), Button).PerformClick()
                        End If
                    End Sub
         Assert.Empty(Modals(Sub() Main.VisualizerToolStripMenuItem1.PerformClick(), work))
@@ -169,10 +203,22 @@ Public Class DrawingJobTests
         Opts.NumUDCellHeight.Value = 100
         Opts.chkbSaveImages.Checked = True
         Opts.FolderBrowserDialog1.SelectedPath = dir
+        Opts.chkbFunShOrgShp.Checked = True
+        Opts.radbOutlineCont.Checked = True
         Main.TextBox1.Text = Squares
         Assert.Equal(1, GeometricFunctions(False, 6))
         Assert.Equal(6, MySettings.Default.GeoAlgNumIndex)
         Assert.Equal({"1-GeoAlg.bmp"}, IO.Directory.GetFiles(dir).Select(Function(p) IO.Path.GetFileName(p)))
+        ' The original shape's outline is drawn in the outline colour, and a comment that leaves a
+        ' token over adds no point to the shape.
+        Dim one = IO.File.ReadAllBytes(IO.Path.Combine(dir, "1-GeoAlg.bmp"))
+        Using b As New Bitmap(New IO.MemoryStream(one))
+            Assert.Contains(Opts.btnOutlineColor.BackColor.ToArgb, Enumerable.Range(0, 100).SelectMany(Function(x) Enumerable.Range(0, 100).Select(Function(y) b.GetPixel(x, y).ToArgb)))
+        End Using
+        Main.TextBox1.Text = Tps(Specimen(Square, "IMAGE=a.jpg", "ID=1", "SCALE=0.5", "COMMENT=No.4"))
+        Assert.Equal(1, GeometricFunctions(False, 6))
+        Assert.Equal(one, IO.File.ReadAllBytes(IO.Path.Combine(dir, "1-GeoAlg.bmp")))
+        Main.TextBox1.Text = Squares
         Assert.Equal(88, GeometricFunctions(True, 6))
         Assert.Equal(88, IO.Directory.GetFiles(dir, "*-GeoAlg.bmp").Length)
         Assert.True(IO.File.Exists(IO.Path.Combine(dir, "88-GeoAlg.bmp")))
@@ -204,6 +250,13 @@ Public Class DrawingJobTests
         Assert.Equal(400 * Math.Sqrt(2) * 1.005, Value(s.lblCS), 0.01)
         Assert.Equal("Centroid: 260, 260", s.lblCentroid.Text)
         Assert.Equal(400 * Math.Sqrt(2), Value(s.lblRefCS), 0.01)
+        ' Wheel and drag release the image they replace.
+        Dim move = GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each e In {(wheel, New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120)), (move, New MouseEventArgs(MouseButtons.Left, 0, 0, 0, 0))}
+            Dim before = s.PictureBox1.Image
+            e.Item1.Invoke(s.PictureBox1, {e.Item2})
+            Assert.Throws(Of ArgumentException)(Function() before.Width)
+        Next
 
         Dim file = IO.Path.Combine(Temp(), "fit.txt")
         Assert.Empty(Modals(Sub() s.Button1.PerformClick(), Sub(f) Choose(Main.SaveFileDialog1, file)))
@@ -221,12 +274,27 @@ Public Class DrawingJobTests
         Fresh()
         Main.TextBox1.Text = Squares
         Opts.chkbTrackLines.Checked = True
-        For Each c In {("", "TrackLines input is empty!"), ("1-x", "Input contains non digit characters other than - ")}
+        Const TooFar = "The number in TrackLines section is greater than the Number of points"
+        For Each c In {("", "TrackLines input is empty!"), ("1-x", "Input contains non digit characters other than - "), ("0-4", TooFar), ("4", TooFar)}
             Opts.txtbTrackLines.Text = c.Item1
             Assert.Equal({c.Item2}, Modals(Sub() Main.VisualizeToolStripMenuItem.PerformClick()))
             Assert.False(MyProject.Forms.ProgressBar.Visible)
         Next
 
+        ' A value that is no number ends Visualize and Geometric Functions with its message.
+        Opts.chkbTrackLines.Checked = False
+        Main.TextBox1.Text = Tps(Specimen("0 0 2 x 2 2 0 2", "IMAGE=a.jpg", "ID=1"))
+        Dim g = MyProject.Forms.GeoAlgorithms
+        For Each job In {Sub() Main.VisualizeToolStripMenuItem.PerformClick(), Sub() Main.GeometicAlgorithmsToolStripMenuItem.PerformClick()}
+            Dim stopped = Modals(job, Sub(f)
+                                          If f Is g Then g.btnStart.PerformClick()
+                                          f.Close()
+                                      End Sub)
+            Assert.StartsWith("Error:", Assert.Single(stopped))
+            Assert.False(MyProject.Forms.ProgressBar.Visible)
+        Next
+
+        Main.TextBox1.Text = Squares
         Dim dir = Temp()
         Environment.CurrentDirectory = dir
         Dim said = Modals(Sub() Main.CToolStripMenuItem.PerformClick())

@@ -66,6 +66,9 @@ Public Class TextJobTests
                       "_1_leaf_one 0 0 2 0 2 2 0 2",
                       "_1_b 1 1 5 1 5 3 1 3",
                       "_2_c 0 0 4 0 4 4 0 4"}, Lines(Run(Main.PASTToolStripMenuItem, Two)))
+        ' A comment before the coordinates, and a value just above a whole number.
+        Assert.Equal({". x1 y1 x2 y2", "_1_a 0 0 2.000001 1"},
+                     Lines(Run(Main.PASTToolStripMenuItem, Tps("LM=0", "POINTS=2", "COMMENT=leaf", "0 0", "2.000001 1", "IMAGE=a.jpg", "ID=1"))))
     End Sub
 
     <Fact>
