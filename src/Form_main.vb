@@ -247,6 +247,7 @@ Public Class Form_main
             ProgressBar.Close()
             dataoutString = dataoutString.Trim
         Catch ex As Exception
+            ProgressBar.Close()
             MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub
@@ -346,6 +347,7 @@ Public Class Form_main
             Next
             ProgressBar.Close()
         Catch ex As Exception
+            ProgressBar.Close()
             MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub
@@ -429,6 +431,7 @@ Public Class Form_main
             Next
             ProgressBar.Close()
         Catch ex As Exception
+            ProgressBar.Close()
             MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub
@@ -737,6 +740,7 @@ Public Class Form_main
             Next
             ProgressBar.Close()
         Catch ex As Exception
+            ProgressBar.Close()
             MessageBox.Show("Error:" & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub

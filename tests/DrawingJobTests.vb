@@ -281,11 +281,12 @@ Public Class DrawingJobTests
             Assert.False(MyProject.Forms.ProgressBar.Visible)
         Next
 
-        ' A value that is no number ends Visualize and Geometric Functions with its message.
+        ' A value that is no number ends a job with its message and closes the progress bar.
         Opts.chkbTrackLines.Checked = False
         Main.TextBox1.Text = Tps(Specimen("0 0 2 x 2 2 0 2", "IMAGE=a.jpg", "ID=1"))
         Dim g = MyProject.Forms.GeoAlgorithms
-        For Each job In {Sub() Main.VisualizeToolStripMenuItem.PerformClick(), Sub() Main.GeometicAlgorithmsToolStripMenuItem.PerformClick()}
+        For Each job In {Sub() Main.VisualizeToolStripMenuItem.PerformClick(), Sub() Main.GeometicAlgorithmsToolStripMenuItem.PerformClick(),
+                         Sub() Main.CentroidToolStripMenuItem.PerformClick(), Sub() Main.CentroidSizeToolStripMenuItem.PerformClick()}
             Dim stopped = Modals(job, Sub(f)
                                           If f Is g Then g.btnStart.PerformClick()
                                           f.Close()
