@@ -125,20 +125,23 @@ Public Class DrawingJobTests
 
         ' Tools > Options: a colour picked for the background, a second pick cancelled, a cell width
         ' and a range, Save.
-        Dim press = "okButton"
+        Dim press = Sub(button As String, c As Color)
+                        Opts.ColorDialog1.Color = c
+                        CType(GetType(ColorDialog).GetField(button, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Opts.ColorDialog1), Button).PerformClick()
+                    End Sub
         Dim work = Sub(f As Form)
                        If f Is Opts() Then
                            Opts.btnBgColor.PerformClick()
                            Assert.Equal(Color.SeaGreen.ToArgb, Opts.btnBgColor.BackColor.ToArgb)
-                           press = "cancelButton"
+                           ' The colour dialog is handed on once; the second time it is cancelled from here.
+                           Opts.BeginInvoke(Sub() press("cancelButton", Color.Red))
                            Opts.btnBgColor.PerformClick()
                            Opts.numUDCellWidth.Value = 700
                            Opts.txtbTrackLines.Text = "2-5"
                            Opts.btnSaveSettings1.PerformClick()
                            Opts.btnExit.PerformClick()
                        Else
-                           Opts.ColorDialog1.Color = If(press = "okButton", Color.SeaGreen, Color.Red)
-                           CType(GetType(ColorDialog).GetField(press, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Opts.ColorDialog1), Button).PerformClick()
+                           press("okButton", Color.SeaGreen)
                        End If
                    End Sub
         Assert.Empty(Modals(Sub() Main.VisualizerToolStripMenuItem1.PerformClick(), work))

@@ -50,13 +50,9 @@ Friend Module Ui
                     f.Close()
                 ElseIf onModal IsNot Nothing Then
                     ' Handed on through the dialog's own message loop, so that this timer keeps
-                    ' closing the message boxes that the handler raises; a dialog shown again is
-                    ' handed on again.
+                    ' closing the message boxes that the handler raises.
                     handed.Add(f)
-                    f.BeginInvoke(Sub()
-                                      onModal(f)
-                                      handed.Remove(f)
-                                  End Sub)
+                    f.BeginInvoke(Sub() onModal(f))
                 Else
                     f.Close()
                 End If
