@@ -7,7 +7,7 @@ Public Class FormVisualizerOptions
     'radb- raddiobutton  
 
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadbOutColFixed.CheckedChanged
+    Private Sub RadbOutColFixed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadbOutColFixed.CheckedChanged
         ' Fixed and Dynamic share Panel2, so each switch fires both handlers. The one that is now
         ' checked sets the outline colour button state.
         If RadbOutColFixed.Checked Then
@@ -15,7 +15,7 @@ Public Class FormVisualizerOptions
         End If
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadbOutColDynamic.CheckedChanged
+    Private Sub RadbOutColDynamic_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadbOutColDynamic.CheckedChanged
 
         If RadbOutColDynamic.Checked Then
             btnOutlineColor.Enabled = False
@@ -23,7 +23,7 @@ Public Class FormVisualizerOptions
         End If
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormVisualizerOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
 
@@ -32,7 +32,7 @@ Public Class FormVisualizerOptions
     ''' <summary>
     ''' The specimen-info checkboxes can be used only while specimen info is shown.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbShowSpInfo.CheckedChanged
+    Private Sub chkbShowSpInfo_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbShowSpInfo.CheckedChanged
         If chkbShowSpInfo.Checked Then
             GroupBox1.Enabled = True
         Else
@@ -79,7 +79,7 @@ Public Class FormVisualizerOptions
 
     End Sub
 
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBgColor.Click
+    Private Sub btnBgColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBgColor.Click
         getBtnColor(sender)
     End Sub
 
@@ -332,11 +332,11 @@ Public Class FormVisualizerOptions
         Me.Close()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuperImpReferenceColor.Click
+    Private Sub btnSuperImpReferenceColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuperImpReferenceColor.Click
         getBtnColor(sender)
     End Sub
 
-    Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuperImpShapeColor.Click
+    Private Sub btnSuperImpShapeColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuperImpShapeColor.Click
         getBtnColor(sender)
     End Sub
 

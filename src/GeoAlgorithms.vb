@@ -1,7 +1,7 @@
 Public Class GeoAlgorithms
 
     'Button Start
-    Private Sub Butjton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Try
             ''''Select the Algorithms Show Mode
             My.Settings.GeoAlgNumIndex = ListBox1.SelectedIndex
