@@ -288,7 +288,7 @@ Public Class FormSuperImposer
 
         ' Dp is shown rounded to two decimals. The other values are shown unrounded, except the
         ' centroid, which is rounded to whole pixels.
-        lblDp.Text = "Dp: " & Math.Round(Visualizer.CaluculateDp(X, Y), 2)
+        lblDp.Text = "Dp: " & Math.Round(Visualizer.CalculateDp(X, Y), 2)
     End Sub
 
 

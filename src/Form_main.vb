@@ -44,9 +44,9 @@ Public Class Form_main
             If SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                 ' StreamWriter replaces an existing file, and WriteLine adds a line break after
                 ' the text.
-                Dim srittore = New StreamWriter(SaveFileDialog1.FileName)
-                srittore.WriteLine(TextBox2.Text)
-                srittore.Close()
+                Dim writer = New StreamWriter(SaveFileDialog1.FileName)
+                writer.WriteLine(TextBox2.Text)
+                writer.Close()
             End If
         Catch ex As Exception
             MessageBox.Show("An Error occured when Saving File", "Error")
@@ -254,7 +254,7 @@ Public Class Form_main
 
     Private Sub CentroidSizeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CentroidSizeToolStripMenuItem.Click
 
-        Dim strInput As String, SID As String, Scale As String, Comment As String
+        Dim strInput As String, SID As String, ImageName As String, Comment As String
         Dim ScaleSP As String
         Dim SplitLandmarks() As String
         Dim dataoutString = "" ' to store the data
@@ -269,7 +269,7 @@ Public Class Form_main
         Dim singleX As Decimal
         Dim singleY As Decimal
         Dim TotalCentroidSize As Decimal
-        Dim CentroidSize As String
+        Dim ScaleText As String
         Dim sinX As Decimal = 0
         Dim sinY As Decimal = 0
         ' set Data Output textbox=nothing
@@ -287,18 +287,16 @@ Public Class Form_main
             ProgressBar.Show()
 
             For i = 1 To SplitLandmarks.Length - 1
-                ' CentroidSize holds the SCALE number text here and ends up in the Scale column.
-                ' When there is no match, that column is left blank.
-                CentroidSize = Regex.Match(SplitLandmarks(i), "SCALE=[0-9]+\.[0-9]+").Value
-                CentroidSize = Regex.Match(CentroidSize, "\d+\.\d+").Value
-                ScaleSP = CentroidSize
+                ' When there is no SCALE= match, the Scale column is left blank.
+                ScaleText = Regex.Match(SplitLandmarks(i), "SCALE=[0-9]+\.[0-9]+").Value
+                ScaleText = Regex.Match(ScaleText, "\d+\.\d+").Value
+                ScaleSP = ScaleText
                 SID = Regex.Match(SplitLandmarks(i), "ID=[0-9]+").Value
                 SID = Regex.Match(SID, "[0-9]+").Value
-                ' Scale holds the image file name and fills the IMAGE column. Unlike PatternImage,
-                ' this pattern accepts no spaces or hyphens.
-                Scale = Regex.Match(SplitLandmarks(i), "IMAGE=[:\\a-zA-Z_\.0-9]+").Value
-                Scale = Regex.Replace(Scale, "IMAGE=", "")
-                Scale = Scale.Trim
+                ' Unlike PatternImage, this pattern accepts no spaces or hyphens.
+                ImageName = Regex.Match(SplitLandmarks(i), "IMAGE=[:\\a-zA-Z_\.0-9]+").Value
+                ImageName = Regex.Replace(ImageName, "IMAGE=", "")
+                ImageName = ImageName.Trim
                 Comment = Regex.Match(SplitLandmarks(i), "COMMENT=[a-zA-Z_\.0-9]+").Value
                 Comment = Regex.Replace(Comment, "COMMENT=", "")
                 Comment = Comment.Trim
@@ -337,7 +335,7 @@ Public Class Form_main
                 ScaleSP = CDec(TotalCentroidSize * CDec(ScaleSP))
                 SumX = 0
                 SumY = 0
-                TextBox2.Text &= SID & ", " & Scale & ", " & Comment & ", " & CentroidSize & ", " & TotalCentroidSize & " ," & ScaleSP & vbNewLine
+                TextBox2.Text &= SID & ", " & ImageName & ", " & Comment & ", " & ScaleText & ", " & TotalCentroidSize & " ," & ScaleSP & vbNewLine
                 ' TotalCentroidSize accumulates inside the loop, so it has to be zeroed before the
                 ' next specimen.
                 TotalCentroidSize = 0
@@ -1134,8 +1132,8 @@ Public Class Form_main
         Dim LabelName As String
         Dim data As String
         Dim x As String = ""
-        Dim Harm As String = ""
-        Dim NPoint As String = ""
+        Dim NPoints As String = ""
+        Dim NHarmonics As String = ""
         Try
             TextBox2.Text = ""
             data = TextBox1.Text
@@ -1147,16 +1145,15 @@ Public Class Form_main
             LabelName = Regex.Replace(LabelName, "\s{2,}", " ")
             LabelName = Regex.Replace(LabelName, "\s", "_")
 
-            NPoint = Regex.Match(data, "N harmonics = [0-9]+").Value
-            NPoint = Regex.Match(NPoint, "[0-9]+").Value
+            NHarmonics = Regex.Match(data, "N harmonics = [0-9]+").Value
+            NHarmonics = Regex.Match(NHarmonics, "[0-9]+").Value
 
             ImageName = Regex.Match(data, "N points = [0-9]+").Value
-            Harm = Regex.Match(ImageName, "[0-9]+").Value
+            NPoints = Regex.Match(ImageName, "[0-9]+").Value
 
             Dim op As Boolean
-            ' There are four coefficients per harmonic, so 20 harmonics give columns 1 to 80. Here
-            ' NPoint holds the harmonic count and Harm holds the point count.
-            For i = 1 To CInt(Val((CDbl(NPoint) * 4)))
+            ' There are four coefficients per harmonic, so 20 harmonics give columns 1 to 80.
+            For i = 1 To CInt(Val((CDbl(NHarmonics) * 4)))
                 x = x & i & " "
             Next
 
@@ -1202,12 +1199,12 @@ Public Class Form_main
     Private Sub ReproducedOutlinesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReproducedOutlinesToolStripMenuItem.Click
         Dim EFAout() As String
         Dim ImageName As String
-        Dim Area As String
-        Dim Harm As String
+        Dim LabelName As String
+        Dim Outline As String
         Dim data As String
         Dim x As String = ""
-        Dim pr As String = ""
-        Dim NPoint As String = ""
+        Dim NPoints As String = ""
+        Dim NHarmonics As String = ""
         Try
             TextBox2.Text = ""
             data = TextBox1.Text
@@ -1216,33 +1213,33 @@ Public Class Form_main
             EFAout = Regex.Split(data, "Label: ")
             x = ". "
             ImageName = Regex.Match(data, "Label:[\sa-zA-Z]+\n").Value
-            Area = Regex.Replace(ImageName, "Label:", "")
-            Area = Area.Trim
-            Area = Regex.Replace(Area, "\s{2,}", " ")
-            Area = Regex.Replace(Area, "\s", "_")
+            LabelName = Regex.Replace(ImageName, "Label:", "")
+            LabelName = LabelName.Trim
+            LabelName = Regex.Replace(LabelName, "\s{2,}", " ")
+            LabelName = Regex.Replace(LabelName, "\s", "_")
 
-            pr = Regex.Match(data, "N points = [0-9]+").Value
-            pr = Regex.Match(pr, "[0-9]+").Value
+            NPoints = Regex.Match(data, "N points = [0-9]+").Value
+            NPoints = Regex.Match(NPoints, "[0-9]+").Value
 
-            NPoint = Regex.Match(data, "N harmonics = [0-9]+").Value
-            NPoint = Regex.Match(NPoint, "[0-9]+").Value
+            NHarmonics = Regex.Match(data, "N harmonics = [0-9]+").Value
+            NHarmonics = Regex.Match(NHarmonics, "[0-9]+").Value
 
             ImageName = Regex.Match(data, "N points = [0-9]+").Value
 
-            For i = 1 To CInt(Val(pr))
+            For i = 1 To CInt(Val(NPoints))
                 x = x & "x" & i & " y" & i & " "
             Next
             x = x & vbNewLine
 
             For i = 1 To EFAout.Length - 1
 
-                Harm = Regex.Match(EFAout(i), "Reproduced outline:[\s\n\d\.\-a-z]+", RegexOptions.IgnoreCase).Value
-                Harm = Regex.Replace(Harm, "Reproduced outline:", "")
-                Harm = Regex.Replace(Harm, "\s+\d+\s+", " ")
-                Harm = Regex.Replace(Harm, "\s{2,}", " ")
-                Harm = Regex.Replace(Harm, "\n", " ")
+                Outline = Regex.Match(EFAout(i), "Reproduced outline:[\s\n\d\.\-a-z]+", RegexOptions.IgnoreCase).Value
+                Outline = Regex.Replace(Outline, "Reproduced outline:", "")
+                Outline = Regex.Replace(Outline, "\s+\d+\s+", " ")
+                Outline = Regex.Replace(Outline, "\s{2,}", " ")
+                Outline = Regex.Replace(Outline, "\n", " ")
                 ' Every row gets group 1 and its block index, e.g. "_1_3" for the third block.
-                x = x & "_1_" & i & Harm & vbNewLine
+                x = x & "_1_" & i & Outline & vbNewLine
             Next
             x = x.Trim
 

@@ -34,22 +34,22 @@ Partial Public Class Visualizer
         ' IndexOutOfRangeException ends the run in the Catch.
         Dim getBX(100000), getBY(100000) As String
         Dim CenterPoints() As Point
-        Dim extraxy, SpanNum, PanelSize As Integer
+        Dim extraxy, xPosition, yPosition As Integer
         Dim getStringArray(100000) As String
         Dim GeoAlgText() As String
         Dim temp, filename, filename2 As String
-        Dim Thick3 As Integer
+        Dim CentroidWidth As Integer
         Dim AlgColor As Color
         Dim pbsize As Integer
-        Dim cola As Object() = New Object() {Color.DarkOrange, Color.Blue, Color.Brown, Color.ForestGreen, Color.DarkOrange, Color.DarkOliveGreen, Color.DarkRed, Color.Green}
+        Dim ColorArray As Object() = New Object() {Color.DarkOrange, Color.Blue, Color.Brown, Color.ForestGreen, Color.DarkOrange, Color.DarkOliveGreen, Color.DarkRed, Color.Green}
         Dim scb As Integer = 1
 
         ' txtbFormSize must hold a whole number. The text is converted implicitly to the Integer
         ' width, and this line sits outside the Try below.
         Width = FormVisualizerOptions.txtbFormSize.Text
-        Thick3 = Convert.ToInt32(FormVisualizerOptions.NumUDCentroidWidth.Value)
+        CentroidWidth = Convert.ToInt32(FormVisualizerOptions.NumUDCentroidWidth.Value)
         ' The outline takes the colour Visualize gives the first specimen.
-        AlgColor = If(FormVisualizerOptions.RadbOutColFixed.Checked, FormVisualizerOptions.btnOutlineColor.BackColor, CType(cola(0), Color))
+        AlgColor = If(FormVisualizerOptions.RadbOutColFixed.Checked, FormVisualizerOptions.btnOutlineColor.BackColor, CType(ColorArray(0), Color))
         If FormVisualizerOptions.chkbMaximizeForm.Checked = True Then
             Me.WindowState = FormWindowState.Maximized
         End If
@@ -167,19 +167,19 @@ Partial Public Class Visualizer
                 ' extraxy is the right edge the next tile would reach. With Panel1 500 wide and
                 ' tiles 120 wide, tiles sit at x 0, 120, 240 and 360. The fifth would end at 600,
                 ' so it wraps to x 0 one row lower.
-                extraxy = pbSizeX + SpanNum
+                extraxy = pbSizeX + xPosition
                 Panel1.BackColor = FormVisualizerOptions.btnGeoBgColor.BackColor
                 ' The first tile never wraps, so a tile wider than the panel still starts in the
-                ' top row instead of leaving that row empty. SpanNum and PanelSize are locals, so
-                ' each call lays out from the panel's top-left corner.
+                ' top row instead of leaving that row empty. xPosition and yPosition are locals,
+                ' so each call lays out from the panel's top-left corner.
                 If extraxy > Panel1.Width And shapeCounter <> 1 Then
-                    SpanNum = 0
-                    PanelSize += pbSizeY
+                    xPosition = 0
+                    yPosition += pbSizeY
                 End If
-                seriPB(pbCounter).Location = New Point(SpanNum, PanelSize)
+                seriPB(pbCounter).Location = New Point(xPosition, yPosition)
                 Panel1.Controls.Add(seriPB(pbCounter))
 
-                SpanNum = SpanNum + pbSizeX
+                xPosition = xPosition + pbSizeX
                 ' A new Bitmap is 32-bit ARGB and starts fully transparent. Nothing fills it with
                 ' a background, so on screen the PictureBox BackColor shows through around the
                 ' dots.
@@ -1766,9 +1766,9 @@ Partial Public Class Visualizer
 
                 If FormVisualizerOptions.chkbFunShOrgShp.Checked = True Then
                     If FormVisualizerOptions.chkbShowCentroid.Checked = True Then
-                        ' A Thick3-wide circle centred on xCenter and yCenter, which Cases 55 and
-                        ' 56 have moved.
-                        g.FillEllipse(CentroidBrush, New Rectangle(xCenter - (Thick3 / 2), yCenter - (Thick3 / 2), Thick3, Thick3))
+                        ' A CentroidWidth-wide circle centred on xCenter and yCenter, which Cases
+                        ' 55 and 56 have moved.
+                        g.FillEllipse(CentroidBrush, New Rectangle(xCenter - (CentroidWidth / 2), yCenter - (CentroidWidth / 2), CentroidWidth, CentroidWidth))
                     End If
 
                     ' Drawn after the Select, so the original points sit on top of the pattern.
@@ -1794,17 +1794,17 @@ Partial Public Class Visualizer
                     Dim rh As Color = FormVisualizerOptions.btnBgColor.BackColor
                     Nowbrush = New SolidBrush(rh)
                     Dim myBitmap1 As Bitmap
-                    Dim garph As Graphics
+                    Dim graph As Graphics
                     Dim rect1 As Rectangle
                     Dim region1 As Region
                     myBitmap1 = New Bitmap(pbSizeX, pbSizeY)
-                    garph = Graphics.FromImage(myBitmap1)
+                    graph = Graphics.FromImage(myBitmap1)
 
                     rect1 = New Rectangle(0, 0, pbSizeX, pbSizeY)
                     region1 = New Region(rect1)
 
-                    garph.FillRegion(Nowbrush, region1)
-                    garph.DrawImage(seriPB(pbCounter).BackgroundImage, 0, 0)
+                    graph.FillRegion(Nowbrush, region1)
+                    graph.DrawImage(seriPB(pbCounter).BackgroundImage, 0, 0)
 
                     ' Named after shapeCounter, which equals the Case number in "all" mode. In
                     ' "Selected" mode shapeCounter is always 1, so every single-algorithm save
@@ -1817,7 +1817,7 @@ Partial Public Class Visualizer
                     myEncoderParameters1.Param(0) = myEncoderParameter1
 
                     myBitmap1.Save(filename, ImageFormat.Bmp)
-                    garph.Dispose()
+                    graph.Dispose()
                     myBitmap1.Dispose()
                     region1.Dispose()
                     Nowbrush.Dispose()

@@ -33,13 +33,13 @@ Partial Public Class Visualizer
 
     'This function searches for the largest coordinate of a point in a set of coordinates
     Function FindMax(ByVal Coordinates() As Decimal)
-        Dim MinCoordinate As Decimal = Coordinates(0)
+        Dim MaxCoordinate As Decimal = Coordinates(0)
         For i = 0 To Coordinates.Length - 1
-            If Coordinates(i) > MinCoordinate Then
-                MinCoordinate = Coordinates(i)
+            If Coordinates(i) > MaxCoordinate Then
+                MaxCoordinate = Coordinates(i)
             End If
         Next
-        Return MinCoordinate
+        Return MaxCoordinate
     End Function
 
     'Draw Mean Shape
@@ -378,7 +378,7 @@ Partial Public Class Visualizer
 
     'This function calculates the Procrustes distance between the average shape and
     ' each observed shape (together with rotation, scaling, translation)
-    Function CaluculateDp(ByVal X() As Decimal, ByVal Y() As Decimal)
+    Function CalculateDp(ByVal X() As Decimal, ByVal Y() As Decimal)
         Dim ProcrustesDistance As Decimal = 0
         For j = 0 To X.Length - 1
             ' This uses the stored reference arrays, so StandardizeShape must have run with
@@ -391,7 +391,7 @@ Partial Public Class Visualizer
 
     'This function calculates the Procrustes distance between the average shape and
     ' each observed shape (only rotation)
-    Function CaluculateDp2(ByVal X() As Decimal, ByVal Y() As Decimal)
+    Function CalculateDp2(ByVal X() As Decimal, ByVal Y() As Decimal)
         Dim ProcrustesDistance As Decimal = 0
         For j = 0 To X.Length - 6
             For k = j To j + 5

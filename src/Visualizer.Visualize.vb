@@ -10,10 +10,10 @@ Partial Public Class Visualizer
     Sub Visualize()
         Try
 
-            Dim StrAll, StrName, strcur, myregEx As String
+            Dim StrImage, StrComment, strcur, myregEx As String
             Dim i As Integer = 0
             Dim strID As String = ""
-            Dim cooord As String() = New String(100000) {}
+            Dim coord As String() = New String(100000) {}
             Dim CoordX As String() = New String(100000) {}
             Dim CoordY As String() = New String(100000) {}
             Dim WidestStart, WidestEnd As Integer
@@ -30,7 +30,7 @@ Partial Public Class Visualizer
             Dim ColorArray As Object() = New Object() {Color.DarkOrange, Color.Blue, Color.Brown, Color.ForestGreen, Color.DarkOrange, Color.DarkOliveGreen, Color.DarkRed, Color.Green}
             Dim ColorCounter As Integer = 1
             Me.Width = CInt(FormVisualizerOptions.txtbFormSize.Text)
-            Dim Str3 As String = ""
+            Dim StrInput As String = ""
             Dim fs As FontStyle
             Dim CentroidSize As Integer
 
@@ -70,15 +70,15 @@ Partial Public Class Visualizer
             Dim pictureBoxfixedWidth As Integer = CInt(pbSizeX + (0.1 * pbSizeX))
 
 
-            Str3 = Form_main.TextBox1.Text
+            StrInput = Form_main.TextBox1.Text
 
-            If Form_main.InputCheck(Str3, "General", 0) = True Then
+            If Form_main.InputCheck(StrInput, "General", 0) = True Then
                 Exit Sub
             End If
 
             ' Splitting on the "LM=n" headers leaves any text before the first header in element
             ' 0, so specimens occupy indices 1 to Length - 1 and element 0 is never drawn.
-            allMatches = Regex.Split(Str3, pattern)
+            allMatches = Regex.Split(StrInput, pattern)
             ' The bar starts at 1 and gains one step per specimen, so it ends exactly at Length.
             ProgressBar.ProgressBar1.Maximum = allMatches.Length
             ProgressBar.ProgressBar1.Minimum = 1
@@ -94,7 +94,7 @@ Partial Public Class Visualizer
             ID(0) = "0"
 
 
-            If Form_main.InputCheck(Str3, "Points", 0) = True Then
+            If Form_main.InputCheck(StrInput, "Points", 0) = True Then
                 Exit Sub
             End If
 
@@ -127,8 +127,8 @@ Partial Public Class Visualizer
             Dim ShapeMeanX(CInt(PointsValue)) As Decimal
             Dim ShapeMeanY(CInt(PointsValue)) As Decimal
 
-            Dim Total_X_Coord(CInt(cooord.Length / 2 - 1)) As Decimal
-            Dim Total_Y_Coord(CInt(cooord.Length / 2 - 1)) As Decimal
+            Dim Total_X_Coord(CInt(coord.Length / 2 - 1)) As Decimal
+            Dim Total_Y_Coord(CInt(coord.Length / 2 - 1)) As Decimal
 
             For l = 1 To aL
                 ' Only a scale with a decimal point matches; "SCALE=2" yields an empty string.
@@ -178,31 +178,31 @@ Partial Public Class Visualizer
 
                 ' The match stops at the first character outside the class, so a path with spaces
                 ' is cut short; COMMENT below works the same way.
-                StrAll = Regex.Match(allMatches(l), "IMAGE=[:\\a-zA-Z_\.0-9]+").Value
-                StrAll = Regex.Replace(StrAll, "IMAGE=", "")
-                StrAll = StrAll.Trim()
-                StrName = Regex.Match(allMatches(l), "COMMENT=[a-zA-Z_\.0-9]+").Value
-                StrName = Regex.Replace(StrName, "COMMENT=", "")
-                StrName = StrName.Trim()
+                StrImage = Regex.Match(allMatches(l), "IMAGE=[:\\a-zA-Z_\.0-9]+").Value
+                StrImage = Regex.Replace(StrImage, "IMAGE=", "")
+                StrImage = StrImage.Trim()
+                StrComment = Regex.Match(allMatches(l), "COMMENT=[a-zA-Z_\.0-9]+").Value
+                StrComment = Regex.Replace(StrComment, "COMMENT=", "")
+                StrComment = StrComment.Trim()
                 allMatches(l) = myConverter(allMatches(l))
                 allMatches(l) = allMatches(l).Trim()
                 ' The converted text is read as space-separated x y pairs; a trailing unpaired
                 ' token is skipped by the Step 2 loop.
-                cooord = Split(allMatches(l), " ")
+                coord = Split(allMatches(l), " ")
                 'fill the two arrays that will be passed to the scaled coordinate arrays
-                For i = 0 To cooord.Length - 2 Step 2
+                For i = 0 To coord.Length - 2 Step 2
                     ' CoordX and CoordY are shared across specimens and are not cleared, so only
                     ' the first Length / 2 entries belong to the current specimen.
-                    CoordX(countert) = cooord(i)
-                    CoordY(countert) = cooord(i + 1)
+                    CoordX(countert) = coord(i)
+                    CoordY(countert) = coord(i + 1)
                     countert += 1
                 Next
                 countert = 0
-                'size the point arrays to 1/2 of the size of cooord
-                Dim pt(cooord.Length \ 2 - 1) As Point
-                CoordXScaled = New Decimal(cooord.Length \ 2 - 1) {}
-                CoordYScaled = New Decimal(cooord.Length \ 2 - 1) {}
-                For i = 0 To cooord.Length \ 2 - 1
+                'size the point arrays to 1/2 of the size of coord
+                Dim pt(coord.Length \ 2 - 1) As Point
+                CoordXScaled = New Decimal(coord.Length \ 2 - 1) {}
+                CoordYScaled = New Decimal(coord.Length \ 2 - 1) {}
+                For i = 0 To coord.Length \ 2 - 1
                     CoordXScaled(i) = CDec(CoordX(i))
                     CoordYScaled(i) = CDec(CoordY(i))
                 Next
@@ -211,7 +211,7 @@ Partial Public Class Visualizer
                     CoordXScaled(0) = CDec(CoordX(0))
                     CoordYScaled(0) = CDec(CoordY(0))
 
-                    For c = 1 To cooord.Length \ 2 - 1
+                    For c = 1 To coord.Length \ 2 - 1
                         ' Each y is mirrored about the first point's y by subtracting the step
                         ' instead of adding it, e.g. y = 10, 15, 12 becomes 10, 5, 8, which turns
                         ' upward-growing input into top-down screen coordinates.
@@ -234,8 +234,8 @@ Partial Public Class Visualizer
                 LMDist = CDec((CoordXScaled(1) - CoordXScaled(0)) ^ 2 + (CoordYScaled(1) - CoordYScaled(0)) ^ 2)
                 LMDist = CDec(Math.Sqrt(CDbl(tempLM)))
                 'Loop to Calculate Distance Between Points
-                For LMX = 0 To cooord.Length \ 2 - 1
-                    For LMY = 0 To cooord.Length \ 2 - 1
+                For LMX = 0 To coord.Length \ 2 - 1
+                    For LMY = 0 To coord.Length \ 2 - 1
                         TempDist = CDec((CoordXScaled(LMY) - CoordXScaled(LMX)) ^ 2 + (CoordYScaled(LMY) - CoordYScaled(LMX)) ^ 2)
                         TempDist = CDec(Math.Sqrt(CDbl(TempDist)))
                         If TempDist > LMDist Then
@@ -266,7 +266,7 @@ Partial Public Class Visualizer
                 MinLine = 0
 
                 'Loop to Calculate Distance Between Points
-                For n = 0 To cooord.Length \ 2 - 1
+                For n = 0 To coord.Length \ 2 - 1
                     'Get The Distance between Centroid & the Point
                     TempDista = CDec((CoordXScaled(n) - MeanX) ^ 2 + (CoordYScaled(n) - MeanY) ^ 2)
                     TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
@@ -287,7 +287,7 @@ Partial Public Class Visualizer
                     MinDista = CDec((CoordXScaled(0) - MeanX) ^ 2 + (CoordYScaled(0) - MeanY) ^ 2)
 
                     MinDista = CDec(Math.Sqrt(CDbl(MinDista)))
-                    For LMX = 0 To cooord.Length \ 2 - 1
+                    For LMX = 0 To coord.Length \ 2 - 1
                         'Get The Distance between Centroid & the Point
                         TempDista = CDec((CoordXScaled(LMX) - MeanX) ^ 2 + (CoordYScaled(LMX) - MeanY) ^ 2)
                         TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
@@ -309,8 +309,8 @@ Partial Public Class Visualizer
                 If FormVisualizerOptions.chkbSaveCoordinates.Checked = True Then
                     ' Each data row starts with "_group_image" so rows can be matched back to
                     ' their group and source image.
-                    strcur = strcur & "_" & groupCounter & "_" & StrAll & " "
-                    For i = 0 To cooord.Length \ 2 - 1
+                    strcur = strcur & "_" & groupCounter & "_" & StrImage & " "
+                    For i = 0 To coord.Length \ 2 - 1
                         strcur = strcur & CoordXScaled(i) & " " & CoordYScaled(i) & " "
                     Next
                     If FormVisualizerOptions.chkbShowCentroid.Checked = True Then
@@ -322,7 +322,7 @@ Partial Public Class Visualizer
                 'end comment
 
                 'fill points into point array
-                For v = 0 To cooord.Length \ 2 - 1
+                For v = 0 To coord.Length \ 2 - 1
                     ' CInt rounds to the nearest pixel for the outline polygon, while the lines
                     ' below use the exact Single values.
                     pt(v) = New Point(CInt(CoordXScaled(v)), CInt(CoordYScaled(v)))
@@ -373,47 +373,47 @@ Partial Public Class Visualizer
                 ptOutlinePEN.Width = CSng(FormVisualizerOptions.NumUDPointOutlineWidth.Value)
 
                 'radiallines
-                Dim myRadiluslinesPEN As New Pen(myRadiusLColor)
-                myRadiluslinesPEN.DashCap = DashCap.Round
-                myRadiluslinesPEN.Width = CSng(FormVisualizerOptions.NumUDRadiLinewidth.Value)
-                For xC = 0 To cooord.Length \ 2 - 1
+                Dim myRadialLinesPEN As New Pen(myRadiusLColor)
+                myRadialLinesPEN.DashCap = DashCap.Round
+                myRadialLinesPEN.Width = CSng(FormVisualizerOptions.NumUDRadiLinewidth.Value)
+                For xC = 0 To coord.Length \ 2 - 1
                     'draw radial lines from each point to centroid
                     If FormVisualizerOptions.chkbShowRadialLines.Checked Then
-                        PicDraw.DrawLine(myRadiluslinesPEN, CSng(CoordXScaled(xC)), CSng(CoordYScaled(xC)), CSng(MeanX), CSng(MeanY))
+                        PicDraw.DrawLine(myRadialLinesPEN, CSng(CoordXScaled(xC)), CSng(CoordYScaled(xC)), CSng(MeanX), CSng(MeanY))
                         ' Every shape element is drawn twice: once into its own cell and once into
                         ' the shared DrawingZone bitmap, which builds the superimposed view of all
                         ' specimens.
-                        DrawingZone.DrawLine(myRadiluslinesPEN, CSng(CoordXScaled(xC)), CSng(CoordYScaled(xC)), CSng(MeanX), CSng(MeanY))
+                        DrawingZone.DrawLine(myRadialLinesPEN, CSng(CoordXScaled(xC)), CSng(CoordYScaled(xC)), CSng(MeanX), CSng(MeanY))
 
                     End If
                 Next
 
                 ' ************************************************************************************************************
                 'Show the tracklines
-                Dim ShouxianlinesColor As Color = FormVisualizerOptions.btnTrackLinesColor.BackColor
+                Dim TrackLinesColor As Color = FormVisualizerOptions.btnTrackLinesColor.BackColor
                 If FormVisualizerOptions.chkbTrackLines.Checked = True Then
 
 
-                    Dim str4 As String = FormVisualizerOptions.txtbTrackLines.Text
+                    Dim StrTrackLines As String = FormVisualizerOptions.txtbTrackLines.Text
                     Dim First_Point As String
 
-                    If str4 = "" Then
+                    If StrTrackLines = "" Then
                         ProgressBar.Close()
                         Form_main.ErShow("TrackLines input is empty!")
                         Exit Sub
-                    ElseIf Regex.IsMatch(str4, "[^-\d]") Then
+                    ElseIf Regex.IsMatch(StrTrackLines, "[^-\d]") Then
                         ProgressBar.Close()
                         Form_main.ErShow("Input contains non digit characters other than - ")
                         Exit Sub
-                    ElseIf Regex.IsMatch(str4, "-") Then
+                    ElseIf Regex.IsMatch(StrTrackLines, "-") Then
                         Dim First_Point1 As String
                         Dim Last_Point As String
 
                         ' The range bounds are the first number before a hyphen and the first
                         ' number after one.
-                        First_Point1 = Regex.Match(str4, "\d+-").Value
+                        First_Point1 = Regex.Match(StrTrackLines, "\d+-").Value
                         First_Point1 = Regex.Match(First_Point1, "\d+").Value
-                        Last_Point = Regex.Match(str4, "-\d+").Value
+                        Last_Point = Regex.Match(StrTrackLines, "-\d+").Value
                         Last_Point = Regex.Match(Last_Point, "\d+").Value
 
                         If CInt(First_Point1) >= CDbl(PointsValue) Or CInt(Last_Point) >= CDbl(PointsValue) Then
@@ -427,21 +427,21 @@ Partial Public Class Visualizer
                             For Ctn = CInt(First_Point1) To CInt(Last_Point)
 
                                 'draw track lines from each point to centroid
-                                PicDraw.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(Ctn)), CSng(CoordYScaled(Ctn)), CSng(MeanX), CSng(MeanY))
-                                DrawingZone.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(Ctn)), CSng(CoordYScaled(Ctn)), CSng(MeanX), CSng(MeanY))
+                                PicDraw.DrawLine(New Pen(TrackLinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(Ctn)), CSng(CoordYScaled(Ctn)), CSng(MeanX), CSng(MeanY))
+                                DrawingZone.DrawLine(New Pen(TrackLinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(Ctn)), CSng(CoordYScaled(Ctn)), CSng(MeanX), CSng(MeanY))
 
                             Next
                         End If
                     Else
                         ' A single number draws one track line from that landmark index.
-                        First_Point = Regex.Match(str4, "\d+").Value
+                        First_Point = Regex.Match(StrTrackLines, "\d+").Value
                         If CInt(First_Point) >= CDbl(PointsValue) Then
                             ProgressBar.Close()
                             Form_main.ErShow("The number in TrackLines section is greater than the Number of points")
                             Exit Sub
                         End If
-                        PicDraw.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
-                        DrawingZone.DrawLine(New Pen(ShouxianlinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
+                        PicDraw.DrawLine(New Pen(TrackLinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
+                        DrawingZone.DrawLine(New Pen(TrackLinesColor, CSng(FormVisualizerOptions.NumUDTrackLinesWidth.Value)), CSng(CoordXScaled(CInt(First_Point))), CSng(CoordYScaled(CInt(First_Point))), CSng(MeanX), CSng(MeanY))
 
                     End If
                 End If
@@ -451,7 +451,7 @@ Partial Public Class Visualizer
 
                     ' The mean shape is built from sums of standardized coordinates; ShowMeanShape
                     ' receives the sums together with the specimen count.
-                    For i = 0 To cooord.Length \ 2 - 1
+                    For i = 0 To coord.Length \ 2 - 1
                         ShapeMeanX(i) += CoordXScaled(i)
                         ShapeMeanY(i) += CoordYScaled(i)
                     Next
@@ -459,7 +459,7 @@ Partial Public Class Visualizer
                 End If
 
                 If FormVisualizerOptions.radbOutlinePoints.Checked = True Then
-                    For i = 0 To cooord.Length \ 2 - 1
+                    For i = 0 To coord.Length \ 2 - 1
                         ' The rectangle is offset by half the width to center the dot on the
                         ' landmark, e.g. width 6 at (100, 50) gives (97, 47, 6, 6).
                         PicDraw.FillEllipse(ptoutlinecolor, New Drawing.Rectangle(CInt(CoordXScaled(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), CInt(CoordYScaled(i) - FormVisualizerOptions.NumUDOutLWidth.Value / 2), CInt(FormVisualizerOptions.NumUDOutLWidth.Value), CInt(FormVisualizerOptions.NumUDOutLWidth.Value)))
@@ -501,7 +501,7 @@ Partial Public Class Visualizer
 
                 If FormVisualizerOptions.chkbShowPointNumber.Checked = True Then
 
-                    For b = 0 To cooord.Length \ 2 - 1
+                    For b = 0 To coord.Length \ 2 - 1
                         Dim pointNumberSize As Integer = CInt(FormVisualizerOptions.NumUDPointNumberSize.Value)
                         Dim pointNumberFont As New Font(FormVisualizerOptions.cmboFont.Text, pointNumberSize, fs, GraphicsUnit.Pixel)
                         Dim pointNumberBrush As New SolidBrush(FormVisualizerOptions.btnPointNumberColor.BackColor)
@@ -566,10 +566,10 @@ Partial Public Class Visualizer
                                 StrInfo &= "ID: " & ID(l) & vbNewLine
                             End If
                             If .chkbImage.Checked = True Then
-                                StrInfo &= "Image: " & StrAll & vbNewLine
+                                StrInfo &= "Image: " & StrImage & vbNewLine
                             End If
                             If .chkbComment.Checked = True Then
-                                StrInfo &= "Comment: " & StrName & vbNewLine
+                                StrInfo &= "Comment: " & StrComment & vbNewLine
                             End If
                             If .chkbOriginalScale.Checked = True Then
                                 StrInfo &= "Original scale: " & scalesplit
