@@ -58,7 +58,6 @@ Public Class FormSuperImposer
             X = Xi
             Y = Yi
             Dim W As Integer = Convert.ToInt32(FormVisualizerOptions.NumUDOutLWidth.Value)
-            Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
             Dim bm As New Bitmap(Me.Width, Me.Height)
             Dim P As Pen
             If Me.specCounter = 1 Then
@@ -189,7 +188,6 @@ Public Class FormSuperImposer
                 dTheta = dTheta * PI / 180
 
                 Dim dP, DQ As Decimal
-                Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
                 Dim bm As New Bitmap(Me.Width, Me.Height)
                 PictureBox1.Image?.Dispose()
                 PictureBox1.Image = bm
@@ -230,7 +228,6 @@ Public Class FormSuperImposer
 
             Else
 
-                Dim localP As Point = PictureBox1.PointToClient(Cursor.Position)
                 Dim bm As New Bitmap(Me.Width, Me.Height)
                 PictureBox1.Image?.Dispose()
                 PictureBox1.Image = bm

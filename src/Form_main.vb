@@ -455,7 +455,6 @@ Public Class Form_main
         Dim scale As String
         Dim curves As String
         Dim ScaleFact As Decimal
-        Dim CounterS As Integer
         Dim textInput As String
         Dim arrText() As String
         Dim Countx As Integer = 0
@@ -507,7 +506,7 @@ Public Class Form_main
             ' Each specimen gets one header row, and its curve rows follow with the first three
             ' columns left empty.
             TextBox2.Text = TextBox2.Text & ID & "," & Image & "," & comment & "," & scale & ",," & vbNewLine
-            For Each mat As System.Text.RegularExpressions.Match In point2
+            For Each mat As Match In point2
                 Cont += 1
                 pointCurve = Regex.Match(mat.Value, "POINTS=[0-9]+").Value
                 pointCurve = Regex.Match(pointCurve, "[0-9]+").Value
@@ -837,9 +836,7 @@ Public Class Form_main
                     CoordY(j) = CoordY(j - 1) - (yDiff(j) - yDiff(j - 1))
                     CoordX(j) = xDiff(j)
                 Next
-                k = 0
-                Dim temp As String = ""
-                Visualizer.StandardizeShape(CoordX, CoordY, CInt(i))
+                Visualizer.StandardizeShape(CoordX, CoordY, i)
                 FormSuperImposer.SuperImpose(Visualizer.CoordXScaled, Visualizer.CoordYScaled)
             Next
             FormSuperImposer.Show()
@@ -1153,7 +1150,7 @@ Public Class Form_main
 
             Dim op As Boolean
             ' There are four coefficients per harmonic, so 20 harmonics give columns 1 to 80.
-            For i = 1 To CInt(Val((CDbl(NHarmonics) * 4)))
+            For i = 1 To CInt(NHarmonics) * 4
                 x = x & i & " "
             Next
 

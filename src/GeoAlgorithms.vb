@@ -38,8 +38,8 @@ Public Class GeoAlgorithms
     Private Sub radbShAllAlg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radbShAllAlg.CheckedChanged
         Try
             If (radbShAllAlg.Checked) Then
-                ' 0 converts to False. The other button's handler turns the list back on.
-                ListBox1.Enabled = 0
+                ' The other button's handler turns the list back on.
+                ListBox1.Enabled = False
             End If
         Catch ex As Exception
             Form_main.ErShow("Error:" + ex.Message)
@@ -49,7 +49,7 @@ Public Class GeoAlgorithms
     Private Sub radbShSeleAlg_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radbShSeleAlg.CheckedChanged
         Try
             If radbShSeleAlg.Checked Then
-                ListBox1.Enabled = 1
+                ListBox1.Enabled = True
             End If
         Catch ex As Exception
             Form_main.ErShow("Error:" + ex.Message)

@@ -25,9 +25,6 @@ Partial Public Class Visualizer
             FunEnd = GeoAlgorithms.ListBox1.SelectedIndex + 1
         End If
 
-        Dim xsize As String
-        Dim fontType As String
-        Dim CurrentLine As String = ""
         Dim lineCounter As Integer = 0
         Dim xCenter, yCenter As Decimal
         ' Room for 100,001 coordinate pairs. A longer list runs past the end, and the
@@ -37,12 +34,10 @@ Partial Public Class Visualizer
         Dim extraxy, xPosition, yPosition As Integer
         Dim getStringArray(100000) As String
         Dim GeoAlgText() As String
-        Dim temp, filename, filename2 As String
+        Dim temp, filename As String
         Dim CentroidWidth As Integer
         Dim AlgColor As Color
-        Dim pbsize As Integer
         Dim ColorArray As Object() = New Object() {Color.DarkOrange, Color.Blue, Color.Brown, Color.ForestGreen, Color.DarkOrange, Color.DarkOliveGreen, Color.DarkRed, Color.Green}
-        Dim scb As Integer = 1
 
         ' txtbFormSize must hold a whole number. The text is converted implicitly to the Integer
         ' width, and this line sits outside the Try below.
@@ -57,9 +52,6 @@ Partial Public Class Visualizer
         ' beyond it are cut off.
         pbSizeX = Convert.ToInt32(FormVisualizerOptions.numUDCellWidth.Value)
         pbSizeY = Convert.ToInt32(FormVisualizerOptions.NumUDCellHeight.Value)
-        Dim getBGColor As Color = FormVisualizerOptions.btnGeoBgColor.BackColor
-        Dim bgBrush As New SolidBrush(FormVisualizerOptions.btnGeoBgColor.BackColor)
-        pbsize = Math.Round(pbSizeX + (0.1 * pbSizeX))
         temp = Form_main.TextBox1.Text
         ' Returns before the Try, so nothing is laid out and the window is not shown.
         If Form_main.InputCheck(temp, "General", 0) = True Then Exit Sub
@@ -92,9 +84,6 @@ Partial Public Class Visualizer
             strNewArray(0) = "0"
 
 
-            If Form_main.InputCheck(temp, "Points", 0) = True Then Exit Sub
-            xsize = Regex.Match(GeoAlgText(1), "POINTS=[0-9]+").Value
-            xsize = Regex.Match(xsize, "[0-9]+").Value
             ' Every pass re-reads the same first landmark block, so all tiles start from the same
             ' shape and differ only in the Case drawn.
             For shapeCounter = 1 To FunStart
@@ -1810,11 +1799,6 @@ Partial Public Class Visualizer
                     ' "Selected" mode shapeCounter is always 1, so every single-algorithm save
                     ' uses the name 1-GeoAlg.bmp whatever the algorithm.
                     filename = FormVisualizerOptions.FolderBrowserDialog1.SelectedPath & IO.Path.DirectorySeparatorChar & CStr(shapeCounter) & "-GeoAlg.bmp"
-
-                    Dim myEncoder1 As System.Drawing.Imaging.Encoder = System.Drawing.Imaging.Encoder.Quality
-                    Dim myEncoderParameters1 As New System.Drawing.Imaging.EncoderParameters(1)
-                    Dim myEncoderParameter1 As New System.Drawing.Imaging.EncoderParameter(myEncoder1, 60L)
-                    myEncoderParameters1.Param(0) = myEncoderParameter1
 
                     myBitmap1.Save(filename, ImageFormat.Bmp)
                     graph.Dispose()

@@ -53,7 +53,6 @@ Partial Public Class Visualizer
             'BACKGROUND
             Dim finalBtImage As New Bitmap(pbSizeX, pbSizeY)
             Dim DrawingZone As Graphics = Graphics.FromImage(finalBtImage)
-            DrawingZone = Graphics.FromImage(finalBtImage)
             DrawingZone.SmoothingMode = SmoothingMode.HighQuality
             DrawingZone.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
             DrawingZone.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -67,7 +66,6 @@ Partial Public Class Visualizer
             Const pattern As String = "LM=[0-9]+"
             Dim countert As Integer = 0
 
-            Dim pictureBoxfixedWidth As Integer = CInt(pbSizeX + (0.1 * pbSizeX))
 
 
             StrInput = Form_main.TextBox1.Text
@@ -127,8 +125,6 @@ Partial Public Class Visualizer
             Dim ShapeMeanX(CInt(PointsValue)) As Decimal
             Dim ShapeMeanY(CInt(PointsValue)) As Decimal
 
-            Dim Total_X_Coord(CInt(coord.Length / 2 - 1)) As Decimal
-            Dim Total_Y_Coord(CInt(coord.Length / 2 - 1)) As Decimal
 
             For l = 1 To aL
                 ' Only a scale with a decimal point matches; "SCALE=2" yields an empty string.
@@ -254,7 +250,7 @@ Partial Public Class Visualizer
 
                 ' Farthest and nearest landmarks from the centroid start from point 0; the strict
                 ' comparisons keep the lowest index on ties.
-                TempDista = CDec(0)
+                TempDista = 0
 
                 'Get the first Distance and Set it to Dista
                 Dista = CDec((CoordXScaled(0) - MeanX) ^ 2 + (CoordYScaled(0) - MeanY) ^ 2)
@@ -272,11 +268,11 @@ Partial Public Class Visualizer
                     TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
                     If TempDista > Dista Then
                         Dista = TempDista
-                        MaxLine = CDec(n) 'Set LM to biggest
+                        MaxLine = n 'Set LM to biggest
                     End If
                     If TempDista < MinDista Then
                         MinDista = TempDista
-                        MinLine = CDec(n)
+                        MinLine = n
                     End If
                 Next
                 'read if the show min or max lines is checked 
@@ -293,11 +289,11 @@ Partial Public Class Visualizer
                         TempDista = CDec(Math.Sqrt(CDbl(TempDista)))
                         If TempDista > Dista Then
                             Dista = TempDista
-                            MaxLine = CInt(LMX) 'Set LM to biggest
+                            MaxLine = LMX 'Set LM to biggest
                         End If
                         If TempDista < MinDista Then
                             MinDista = TempDista
-                            MinLine = CInt(LMX)
+                            MinLine = LMX
                         End If
                     Next
                 End If
