@@ -1,5 +1,4 @@
 Partial Public Class Visualizer
-    Inherits System.Windows.Forms.Form
 
     Private Sub Visualizer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Panel1.Focus()

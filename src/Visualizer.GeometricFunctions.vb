@@ -3,7 +3,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
 Imports System.Drawing.Text
 Partial Public Class Visualizer
-    Inherits Form
 
     ''' <summary>
     ''' Draws the first landmark block as PictureBox tiles on Panel1, one tile per pass of the loop

@@ -1,6 +1,5 @@
 Imports System.Math
 Partial Public Class Visualizer
-    Inherits System.Windows.Forms.Form
 
     Private Sub Visualizer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()

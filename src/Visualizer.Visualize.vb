@@ -4,7 +4,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Text.RegularExpressions
 Imports System.IO
 Partial Public Class Visualizer
-    Inherits Form
 
 
     Sub Visualize()
