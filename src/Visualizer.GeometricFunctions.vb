@@ -97,12 +97,12 @@ Partial Public Class Visualizer
 
                 ' Steps through whole pairs. With an odd token count the last token has no partner
                 ' and is skipped.
-                For counter21 = 0 To getStringArray.Length - 2 Step 2
-                    getBX(lineCounter) = getStringArray(counter21)
-                    getBY(lineCounter) = getStringArray(counter21 + 1)
+                For counter2 = 0 To getStringArray.Length - 2 Step 2
+                    getBX(lineCounter) = getStringArray(counter2)
+                    getBY(lineCounter) = getStringArray(counter2 + 1)
 
                     lineCounter += 1
-                Next counter21
+                Next counter2
 
                 lineCounter = 0
 
